@@ -81,6 +81,7 @@ Public Class Form1
                 CopyFilesOnlyWithWildCard(My.Application.Info.DirectoryPath & "\Questions\", "*.*", glbStorageFolder & "\Questions")
                 CopyFilesOnlyWithWildCard(My.Application.Info.DirectoryPath & "\Sounds\", "*.*", glbStorageFolder & "\Sounds")
                 CopyFilesOnlyWithWildCard(My.Application.Info.DirectoryPath & "\Data\", "*.*", glbStorageFolder & "\Data")
+                CopyFilesOnlyWithWildCard(My.Application.Info.DirectoryPath & "\", "SAG3_Setup*.txt", glbStorageFolder)
                 ' The folder is saved only after the initial copy, so later starts take the Else
                 ' branch and never copy the shipped files over the player's own edits.
                 SaveSetting(ProductCode, "Config", "Folder", glbStorageFolder)
