@@ -239,7 +239,7 @@ Public Class Form1
                         imgPicturesFileName(intCounter) = Nothing
                     ElseIf File.Exists(glbStorageFolder & "\Buttons\" & LineArray(intCounter + 24)) = True Then
                         imgPicturesFileName(intCounter) = LineArray(intCounter + 24)
-                        frmImageToBeResized = Image.FromFile(glbStorageFolder & "\Buttons\" & imgPicturesFileName(intCounter))
+                        frmImageToBeResized = Image.FromFile((glbStorageFolder & "\Buttons\" & imgPicturesFileName(intCounter)).Replace("\", IO.Path.DirectorySeparatorChar))
                         ' Only S, M and L produce a resized picture; any other size code leaves
                         ' imgPictures unchanged for this slot.
                         Select Case strButtonSize
@@ -346,7 +346,7 @@ Public Class Form1
                         pb1.Image = Nothing
                         pb1.SizeMode = PictureBoxSizeMode.StretchImage
                         pb1.BackgroundImageLayout = ImageLayout.Tile
-                        Dim frmImageToBeResized2 As Bitmap = New Bitmap(glbStorageFolder & "\Background\" & strPictures(intCurrentPicture))
+                        Dim frmImageToBeResized2 As Bitmap = New Bitmap((glbStorageFolder & "\Background\" & strPictures(intCurrentPicture)).Replace("\", IO.Path.DirectorySeparatorChar))
                         pb1.Image = frmImageToBeResized2
                         frmImageToBeResized2 = Nothing
 
@@ -471,15 +471,15 @@ Public Class Form1
                     RoundButton1.BackColor = clrBackColor(intClrCount)
                     RoundButton1.Tag = ""
                     RoundButton1.Image = Nothing
-                    intClrCount = intClrCount + 1
-                    ' Wraps the sequence; with intColorsToUse = 4 the slots cycle 0, 1, 2, 3, 0.
-                    If intClrCount > (intColorsToUse - 1) Then
-                        intClrCount = 0
-                    End If
                 Else
                     'set up pictures if we have it set up and are using them
                     RoundButton1.Image = imgPictures(intClrCount)
                     RoundButton1.Tag = imgPicturesFileName(intClrCount)
+                End If
+                intClrCount = intClrCount + 1
+                ' Wraps the sequence; with intColorsToUse = 4 the slots cycle 0, 1, 2, 3, 0.
+                If intClrCount > (intColorsToUse - 1) Then
+                    intClrCount = 0
                 End If
 
             Else

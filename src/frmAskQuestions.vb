@@ -53,7 +53,7 @@ Public Class frmAskQuestions
             If Trim(arrImages(intPix)).Length > 0 Then
                 blnPictures = True
                 strPath = Trim(arrImages(intPix))
-                imgPic = Image.FromFile(glbStorageFolder & "\Questions\" & strPath)
+                imgPic = Image.FromFile((glbStorageFolder & "\Questions\" & strPath).Replace("\", IO.Path.DirectorySeparatorChar))
                 Select Case intPix
                     Case 0
                         pb1.Image = ResizeImage(imgPic, 100, 100)

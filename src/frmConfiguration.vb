@@ -183,7 +183,7 @@ Public Class frmConfiguration
                             ''the image will be resized according to the choice of button size
                             If File.Exists(glbStorageFolder & "\Buttons\" & strSetupValues(i + 24)) Then
                                 Dim img As Image
-                                img = Image.FromFile(glbStorageFolder & "\Buttons\" & strSetupValues(i + 24))
+                                img = Image.FromFile((glbStorageFolder & "\Buttons\" & strSetupValues(i + 24)).Replace("\", IO.Path.DirectorySeparatorChar))
                                 ' The grid shows a 40x40 thumbnail. The game copy below is 80, 180
                                 ' or 280 pixels square for S, M or L.
                                 dgv2.Rows(i).Cells(3).Value = ResizeImage(img, 40, 40)
@@ -191,7 +191,7 @@ Public Class frmConfiguration
                                 img = Nothing
                                 ''superfluous code for completeness. This is normally done after game returns, but can't be done for first time
                                 imgPicturesFileName(i) = strSetupValues(i + 24)
-                                img = Image.FromFile(glbStorageFolder & "\Buttons\" & imgPicturesFileName(i))
+                                img = Image.FromFile((glbStorageFolder & "\Buttons\" & imgPicturesFileName(i)).Replace("\", IO.Path.DirectorySeparatorChar))
                                 ' This uses the global strButtonSize, not field 15 read above. A
                                 ' value other than S, M or L leaves imgPictures(i) as it was.
                                 Select Case strButtonSize
@@ -494,6 +494,8 @@ Public Class frmConfiguration
             strConfigPassword = strSetupValues(30)
             If strSetupValues(31) = "" Then
                 intIterations = 0
+            Else
+                intIterations = strSetupValues(31)
             End If
             Dim img As Image
             For i = 0 To 5
@@ -508,7 +510,7 @@ Public Class frmConfiguration
                 Else
                     If File.Exists(glbStorageFolder & "\Buttons\" & strSetupValues(i + 24)) Then
                         imgPicturesFileName(i) = strSetupValues(i + 24)
-                        img = Image.FromFile(glbStorageFolder & "\Buttons\" & imgPicturesFileName(i))
+                        img = Image.FromFile((glbStorageFolder & "\Buttons\" & imgPicturesFileName(i)).Replace("\", IO.Path.DirectorySeparatorChar))
                         Select Case strButtonSize
                             Case "S"
                                 imgPictures(i) = ResizeImage(img, 80, 80)
@@ -549,7 +551,7 @@ Public Class frmConfiguration
             ofd1.InitialDirectory = glbStorageFolder
             If ofd1.ShowDialog = Windows.Forms.DialogResult.OK Then
                 Dim strfields() As String
-                strfields = Split(ofd1.FileName, "\")
+                strfields = Split(ofd1.FileName, IO.Path.DirectorySeparatorChar)
                 strFile = strfields(strfields.Length - 1)
                 ' Duplicates are detected by file name alone within Background, and a duplicate is
                 ' never copied.
@@ -787,7 +789,7 @@ Public Class frmConfiguration
         If Len(Trim(lstImages.SelectedItem)) > 0 Then
             Dim img As Image
             ' Image.FromFile keeps the file open until the Image is disposed.
-            img = Image.FromFile(glbStorageFolder & "\Buttons\" & lstImages.SelectedItem)
+            img = Image.FromFile((glbStorageFolder & "\Buttons\" & lstImages.SelectedItem).Replace("\", IO.Path.DirectorySeparatorChar))
             dgv2.Rows(intListImage).Cells(3).Value = ResizeImage(img, 40, 40)
             ' Only the grid changes here. The globals take the new picture when OK is pressed.
             dgv2.Rows(intListImage).Cells(4).Value = lstImages.SelectedItem
@@ -814,7 +816,7 @@ Public Class frmConfiguration
             ofd1.InitialDirectory = glbStorageFolder
             If ofd1.ShowDialog = Windows.Forms.DialogResult.OK Then
                 Dim strfields() As String
-                strfields = Split(ofd1.FileName, "\")
+                strfields = Split(ofd1.FileName, IO.Path.DirectorySeparatorChar)
                 strFile = strfields(strfields.Length - 1)
                 If File.Exists(glbStorageFolder & "\Buttons\" & strFile) Then
                     MsgBox("File already exists in table")

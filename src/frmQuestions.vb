@@ -352,7 +352,7 @@ ChkQuestion:
         For X = 0 To strA1.Length - 1
             If Trim(strA1(X)).Length > 0 Then
                 strWork = Trim(strA1(X))
-                Dim imgOri As System.Drawing.Image = System.Drawing.Image.FromFile(glbStorageFolder & "\Questions\" & strWork)
+                Dim imgOri As System.Drawing.Image = System.Drawing.Image.FromFile((glbStorageFolder & "\Questions\" & strWork).Replace("\", IO.Path.DirectorySeparatorChar))
                 Select Case X
                     Case 0
                         pb1.Image = ResizeImage(imgOri, 100, 100)
@@ -547,13 +547,13 @@ ChkQuestion:
         ofd1.FileName = ""
         ofd1.InitialDirectory = glbStorageFolder & "\Questions"
         If ofd1.ShowDialog = Windows.Forms.DialogResult.OK Then
-            Dim strA() As String = Split(ofd1.FileName, "\")
+            Dim strA() As String = Split(ofd1.FileName, IO.Path.DirectorySeparatorChar)
             ' Only the file name is kept. Pictures are always read from the Questions folder.
             strFilePath = strA(strA.Length - 1)
             'Check to see if it is already on the questions folder
             If Not File.Exists(glbStorageFolder & "\Questions\" & strFilePath) Then File.Copy(ofd1.FileName, glbStorageFolder & "\Questions\" & strFilePath)
             PassPictureBox.Tag = strFilePath
-            Dim imgOri As System.Drawing.Image = System.Drawing.Image.FromFile(glbStorageFolder & "\Questions\" & strFilePath)
+            Dim imgOri As System.Drawing.Image = System.Drawing.Image.FromFile((glbStorageFolder & "\Questions\" & strFilePath).Replace("\", IO.Path.DirectorySeparatorChar))
             PassPictureBox.Image = ResizeImage(imgOri, 100, 100)
 
             PassPictureBox.Tag = strFilePath

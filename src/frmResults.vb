@@ -4,7 +4,7 @@ Public Class frmResults
         Dim mPercentage As Double = 0.0
         Dim mStringOut As String = ""
         Try
-            If IO.File.Exists(glbStorageFolder & "\SAG3_results.txt") = True Then
+            If IO.File.Exists(glbStorageFolder & "\SAG3_Results.txt") = True Then
                 Dim objReader1 As New System.IO.StreamReader(glbStorageFolder & "\SAG3_Results.txt")
                 Dim strTemp1 As String = "X"
                 strTemp1 = objReader1.ReadLine()
@@ -28,7 +28,7 @@ Public Class frmResults
                             mPercentage = 0
                         End Try
                         mStringOut = Format(mPercentage, "####0.0")
-                        dgv1.Rows.Add(New Object() {Ar(0), Ar(1), mStringOut, Ar(3), Ar(4), Ar(5), Ar(6), Ar(7), Ar(8), Ar(9), Ar(10), Ar(11), Ar(12)})
+                        dgv1.Rows.Add(New Object() {Ar(0), Ar(1), mStringOut, Ar(3), Ar(4), Ar(5), Ar(6), Ar(7), Ar(8), Ar(9), Ar(10), Ar(11)})
                         strTemp1 = objReader1.ReadLine()
                     End If
                 Loop

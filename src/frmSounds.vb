@@ -1,14 +1,14 @@
 Public Class frmSounds
     ' table that links descriptions of sounds to file names
-    Dim strTable(,) As String = {{"Question answered correctly", "Correct.wav"}, _
-                                {"Question answered incorrectly", "InCorrect.wav"}, _
+    Dim strTable(,) As String = {{"Question answered correctly", "correct.wav"}, _
+                                {"Question answered incorrectly", "incorrect.wav"}, _
                                 {"Correct button clicked", "CorrectButton.wav"}, _
                                 {"Wrong button clicked", "WrongButton.wav"}, _
                                 {"Winner Sound", "Winner.wav"}}
     Private Sub frmSounds_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         dgv1.Rows.Clear()
-        For i As Integer = 0 To 3
+        For i As Integer = 0 To 4
             dgv1.Rows.Add()
         Next
         For i As Integer = 0 To 4
@@ -61,8 +61,8 @@ Public Class frmSounds
                 Try
                     Dim strFilename As String = dgv1.Rows(e.RowIndex).Cells(5).Value
 
-                    ' The backup name puts "Original" before the extension, e.g. "Correct.wav"
-                    ' becomes "CorrectOriginal.wav". If no backup exists, the current file is kept
+                    ' The backup name puts "Original" before the extension, e.g. "correct.wav"
+                    ' becomes "correctOriginal.wav". If no backup exists, the current file is kept
                     ' and the copy below throws, showing the message.
                     If System.IO.File.Exists(glbStorageFolder & "\Sounds\" & strFilename.Replace(".wav", "Original.wav")) = True Then
                         System.IO.File.Delete(glbStorageFolder & "\Sounds\" & strFilename)
