@@ -555,7 +555,7 @@ Public Class Form1
         tmrMove.Enabled = False
         tmrElapsed.Enabled = False
         ' When no video is open, these MCI commands simply return an error code, which is ignored.
-        mciSendString("pause movie", Nothing, 0, 0)
+        mciSendString("pause movie", 0, 0, 0)
     End Sub
 
     Private Sub btnresume_Click(sender As Object, e As EventArgs) Handles btnresume.Click
@@ -714,7 +714,7 @@ Public Class Form1
         ' the questions are exhausted.
         If Len(Trim(strGroupLevel)) <> 0 Then
             'increase count and ask question
-            mciSendString("pause movie", Nothing, 0, 0)
+            mciSendString("pause movie", 0, 0, 0)
             tmrMove.Enabled = False
             RoundButton1.Visible = False
             Dim FormToCall As New frmAskQuestions
@@ -738,7 +738,7 @@ Public Class Form1
                 Return
             End If
             tmrMove.Enabled = True
-            mciSendString("resume movie", Nothing, 0, 0)
+            mciSendString("resume movie", 0, 0, 0)
         End If
     End Sub
 
