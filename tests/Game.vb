@@ -91,6 +91,34 @@ Friend Module Game
                End Sub
     End Function
 
+    ''' <summary>Checks that the message box says this, then presses the button.</summary>
+    Function Reading(ByVal expected As String, Optional ByVal caption As String = "OK") As Action(Of Form)
+        Return Sub(f)
+                   Dim said As String = String.Join(" ", f.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
+                       Where(Function(field) field.FieldType Is GetType(String)).Select(Function(field) CStr(field.GetValue(f))))
+                   Assert.Contains(expected, said)
+                   Press(caption)(f)
+               End Sub
+    End Function
+
+    ''' <summary>Answers a file dialog with this file.</summary>
+    Function Choosing(ByVal fileName As String) As Action(Of Form)
+        Return Sub(f)
+                   Controls(Of ComboBox)(f).First(Function(c) c.Visible AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = fileName
+                   Press("Open")(f)
+               End Sub
+    End Function
+
+    ''' <summary>Clicks a control the way the mouse does, through its own Click event.</summary>
+    Sub ClickOn(ByVal target As Control)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>Clicks a grid cell's content, as the grid raises it.</summary>
+    Sub ClickCell(ByVal grid As DataGridView, ByVal column As Integer, ByVal row As Integer)
+        GetType(DataGridView).GetMethod("OnCellContentClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(column, row)})
+    End Sub
+
     ''' <summary>Leaves the window to close by itself.</summary>
     ReadOnly Waiting As Action(Of Form) = Sub(f)
                                           End Sub

@@ -20,4 +20,119 @@ Public Class StartTests
             Assert.Equal(3, intNoOfQuestions)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub ProductCodeNamesTheProductAndAnUnknownCodeStaysAsItIs()
+        Assert.Equal("SimpleGame3", DecodeProductCode("S3"))
+        Assert.Equal("Q7", DecodeProductCode("Q7"))
+    End Sub
+
+    <Fact>
+    Public Sub SetupFileOfTheWrongShapeIsDeletedAtStart()
+        Dim folder As String = NewStorage()
+        File.WriteAllText(Path.Combine(folder, "SAG3_Setup.txt"), "6,1,2")
+        Dim main As New Form1
+        Answering(Sub() main.Show(), Reading("Setup Screen File invalid format"), Press("Ok"))
+        main.Dispose()
+        Assert.False(File.Exists(Path.Combine(folder, "SAG3_Setup.txt")))
+    End Sub
+
+    <Fact>
+    Public Sub SmallButtonIsRoundAtItsSize()
+        NewStorage(15, "S")
+        Using main As Form1 = OpenGame()
+            Assert.Equal(New Size(80, 80), main.RoundButton1.Size)
+            Assert.True(main.RoundButton1.Region.IsVisible(40, 40))
+            Assert.False(main.RoundButton1.Region.IsVisible(3, 3))
+            Assert.False(main.RoundButton1.Region.IsVisible(76, 76))
+        End Using
+    End Sub
+
+    Private Class Bar
+        Inherits MyVerticalProgressBar
+        Public ReadOnly Property WindowStyle As Integer
+            Get
+                Return CreateParams.Style
+            End Get
+        End Property
+    End Class
+
+    <Fact>
+    Public Sub ProgressBarIsVertical()
+        Assert.Equal(&H4, New Bar().WindowStyle And &H4)
+    End Sub
+
+    Private Shared Function Shortcut() As String
+        Return Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Desktop), "Simple Game 3.lnk")
+    End Function
+
+    <Fact>
+    Public Sub CreateShortcutPutsTheProgramOnTheDesktop()
+        NewStorage()
+        File.Delete(Shortcut())
+        Using main As Form1 = OpenGame()
+            main.CreateShortcutToolStripMenuItem.PerformClick()
+        End Using
+        Dim exe As String = GetType(Form1).Assembly.Location
+        Assert.Contains("""" & exe & """", File.ReadAllText(Shortcut()))
+        Assert.Contains("Path=" & Path.GetDirectoryName(exe), File.ReadAllText(Shortcut()))
+    End Sub
+
+    ''' <summary>As Mono's installutil runs it: Install, Commit, then the Committed event.</summary>
+    <Fact>
+    Public Sub InstallerCommitCreatesTheShortcutAndSaysSo()
+        File.Delete(Shortcut())
+        Dim state As New Hashtable
+        Dim installer As New OffLine.Installer.InstallerClass
+        Answering(Sub()
+                      installer.Install(state)
+                      installer.Commit(state)
+                      GetType(Configuration.Install.Installer).GetMethod("OnCommitted", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(installer, {state})
+                  End Sub, Reading("shortcut to Simple Game 3 has been created"))
+        Assert.True(File.Exists(Shortcut()))
+    End Sub
+
+    <Fact>
+    Public Sub HelpFileShipsBesideTheProgram()
+        NewStorage()
+        Using main As Form1 = OpenGame()
+            main.HelpToolStripMenuItem.PerformClick()
+        End Using
+        Dim chm() As Byte = File.ReadAllBytes(Path.Combine(Path.GetDirectoryName(GetType(Form1).Assembly.Location), "SimpleGame3.chm"))
+        Assert.Equal("ITSF", Text.Encoding.ASCII.GetString(chm, 0, 4))
+    End Sub
+
+    <Fact>
+    Public Sub AboutTellsWhatTheGameIs()
+        NewStorage()
+        Using main As Form1 = OpenGame()
+            main.btnStart.PerformClick()
+            Answering(Sub() main.AboutToolStripMenuItem.PerformClick(), Reading("so you can have a bit of fun"))
+            Assert.False(main.tmrMove.Enabled)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Close Program ends the whole process, so the test runs itself again in a process of its own
+    ''' (CLOSE_PROGRAM_CHILD set) and sees that process end, before its runner could report.
+    ''' </summary>
+    <Fact>
+    Public Sub CloseProgramEndsTheProcess()
+        If Environment.GetEnvironmentVariable("CLOSE_PROGRAM_CHILD") = "1" Then
+            Dim main As Form1 = OpenGame()
+            main.btnCloseProgram.PerformClick()
+            Return
+        End If
+        NewStorage()
+        Dim start As New ProcessStartInfo("mono", "xunit.console.exe SimpleGame3.Tests.dll -noappdomain -method SimpleGame3.Tests.StartTests.CloseProgramEndsTheProcess") With {
+            .WorkingDirectory = ProgramFolder, .UseShellExecute = False, .RedirectStandardOutput = True}
+        start.EnvironmentVariables("CLOSE_PROGRAM_CHILD") = "1"
+        Using child As Process = Process.Start(start)
+            Dim said As String = child.StandardOutput.ReadToEnd()
+            Assert.True(child.WaitForExit(60000))
+            Assert.Equal(0, child.ExitCode)
+            Assert.Contains("Starting:", said)
+            Assert.DoesNotContain("Total:", said)
+        End Using
+    End Sub
 End Class
