@@ -519,7 +519,6 @@ Public Class Form1
                         intCountIterations = intCountIterations + 1
                         If intCountIterations >= intIterations Then
                             blnStop = True
-                            Return
                         End If
                     End If
                 Else
