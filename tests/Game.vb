@@ -1,4 +1,3 @@
-Imports System.Linq
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
