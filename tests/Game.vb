@@ -46,15 +46,24 @@ Friend Module Game
 
     ''' <summary>
     ''' Runs a step of the program; each modal window that comes up meanwhile gets the next answer,
-    ''' in order. Fails when a window comes up that has no answer, or an answer is left over.
+    ''' in order. Fails when an answer fails, a window comes up that has no answer, or an answer is
+    ''' left over.
     ''' </summary>
     Sub Answering(ByVal stepToRun As Action, ParamArray answers() As Action(Of Form))
         Dim pending As New Queue(Of Action(Of Form))(answers)
         Dim seen As New List(Of Form)
         Dim unexpected As New List(Of String)
+        Dim failures As New List(Of String)
+        Dim deadline As DateTime = Now.AddSeconds(60)
         Dim ticker As New Timer With {.Interval = 100}
         AddHandler ticker.Tick,
             Sub()
+                If Now > deadline Then
+                    failures.Add("timed out")
+                    For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(w) w.Modal).ToList()
+                        f.DialogResult = DialogResult.Cancel
+                    Next
+                End If
                 Dim dialog As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(
                     Function(f) f.Modal AndAlso f.Visible AndAlso Not seen.Contains(f))
                 If dialog Is Nothing Then Return
@@ -64,7 +73,14 @@ Friend Module Game
                     dialog.DialogResult = DialogResult.Cancel
                 Else
                     Dim answer As Action(Of Form) = pending.Dequeue()
-                    dialog.BeginInvoke(Sub() answer(dialog))
+                    dialog.BeginInvoke(Sub()
+                                           Try
+                                               answer(dialog)
+                                           Catch ex As Exception
+                                               failures.Add(ex.ToString())
+                                               dialog.DialogResult = DialogResult.Cancel
+                                           End Try
+                                       End Sub)
                 End If
             End Sub
         ticker.Start()
@@ -73,6 +89,7 @@ Friend Module Game
         Finally
             ticker.Dispose()
         End Try
+        Assert.Empty(failures)
         Assert.Empty(unexpected)
         Assert.Empty(pending)
     End Sub
@@ -111,6 +128,18 @@ Friend Module Game
     ''' <summary>Clicks a control the way the mouse does, through its own Click event.</summary>
     Sub ClickOn(ByVal target As Control)
         GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>Lets a mouse button go over a control, through its own MouseUp event.</summary>
+    Sub MouseUpOn(ByVal target As Control, ByVal button As MouseButtons)
+        GetType(Control).GetMethod("OnMouseUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, {New MouseEventArgs(button, 1, 5, 5, 0)})
+    End Sub
+
+    ''' <summary>Clicks the moving button while it shows the key colour.</summary>
+    Sub HitKey(ByVal main As Form1)
+        main.RoundButton1.Visible = True
+        main.RoundButton1.BackColor = clrBackColor(intOneColorToUse)
+        main.RoundButton1.PerformClick()
     End Sub
 
     ''' <summary>Clicks a grid cell's content, as the grid raises it.</summary>

@@ -55,9 +55,7 @@ Public Class PlayTests
         NewStorage()
         Using main As Form1 = OpenGame()
             main.btnStart.PerformClick()
-            main.RoundButton1.Visible = True
-            main.RoundButton1.BackColor = clrBackColor(intOneColorToUse)
-            Answering(Sub() main.RoundButton1.PerformClick(), Press("Bypass"))
+            Answering(Sub() HitKey(main), Press("Bypass"))
             Assert.Equal(1, intSuccessfulButtonClicks)
             Assert.Equal(1, intQuestionsAsked)
             main.RoundButton1.Visible = True
