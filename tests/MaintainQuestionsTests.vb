@@ -1,0 +1,124 @@
+Public Class MaintainQuestionsTests
+
+    ''' <summary>
+    ''' Opens Add/Modify questions from the menu and does the work in it; the other answers are for
+    ''' the message boxes the work brings up. The game is not started again afterwards.
+    ''' </summary>
+    Private Shared Sub Maintain(ByVal main As Form1, ByVal work As Action(Of frmQuestions), ParamArray messages() As Action(Of Form))
+        Dim answers As New List(Of Action(Of Form)) From {Sub(f) work(DirectCast(f, frmQuestions))}
+        answers.AddRange(messages)
+        answers.Add(Press("No"))
+        Answering(Sub() main.AddModifyQuestionsToolStripMenuItem.PerformClick(), answers.ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub NewQuestionInANewGroupIsSavedOnExitWithABackup()
+        Dim questions As String = Path.Combine(NewStorage(), "Questions", "SAG3_Questions.txt")
+        Dim before As String = File.ReadAllText(questions)
+        Using main As Form1 = OpenGame()
+            Maintain(main, Sub(q)
+                               q.txtQG.Text = "G3"
+                               q.txtQGDescription.Text = "Colours"
+                               q.txtQGTopScore.Text = "10"
+                               q.txtQN.Text = "1"
+                               q.txtQNScore.Text = "10"
+                               q.txtQuestion.Text = "What colour is the sky"
+                               q.txtAnswer.Text = "Blue"
+                               q.btnOK.PerformClick()
+                               Assert.Equal("01 What colour is the sky", q.lstQuestions.Items(0))
+                               q.btnExit.PerformClick()
+                           End Sub, Reading("Group does not exist", "Yes"), Reading("Question does not exist", "Yes"))
+        End Using
+        Assert.Equal(before, File.ReadAllText(Path.ChangeExtension(questions, "bak")))
+        Assert.Contains("G3~Colours~10~01~10~What colour is the sky~Blue~False~0~::::~", File.ReadAllLines(questions))
+    End Sub
+
+    <Fact>
+    Public Sub DeletedQuestionAndGroupAreLeftOutOfTheSavedFile()
+        Dim questions As String = Path.Combine(NewStorage(), "Questions", "SAG3_Questions.txt")
+        Using main As Form1 = OpenGame()
+            Maintain(main, Sub(q)
+                               q.cboQG.SelectedIndex = 0
+                               Assert.Equal("G1", q.txtQG.Text)
+                               Assert.Equal(3, q.lstQuestions.Items.Count)
+                               q.lstQuestions.SelectedIndex = 1
+                               Assert.Equal("Cat:Dog:Cow", q.txtAnswer.Text)
+                               q.btnDeleteQuestion.PerformClick()
+                               Assert.Equal(2, q.lstQuestions.Items.Count)
+                               q.txtQG.Text = "G2"
+                               q.btnDeleteGroup.PerformClick()
+                               q.btnExit.PerformClick()
+                           End Sub)
+        End Using
+        Dim lines() As String = File.ReadAllLines(questions)
+        Assert.Equal(2, lines.Length)
+        Assert.All(lines, Sub(line) Assert.StartsWith("G1~Animals~30~", line))
+        Assert.DoesNotContain(lines, Function(line) line.Contains("barks"))
+    End Sub
+
+    <Fact>
+    Public Sub PictureIsPickedWithALeftClickAndRemovedWithARightClick()
+        Dim folder As String = NewStorage()
+        Dim elsewhere As String = Path.Combine(Path.GetTempPath(), "sg3-" & Guid.NewGuid().ToString("N"), "Yellow.jpg")
+        Directory.CreateDirectory(Path.GetDirectoryName(elsewhere))
+        File.Copy(Path.Combine(folder, "Questions", "Red.jpg"), elsewhere)
+        Using main As Form1 = OpenGame()
+            Maintain(main, Sub(q)
+                               MouseUpOn(q.pb2, MouseButtons.Left)
+                               Assert.Equal("Yellow.jpg", q.pb2.Tag)
+                               Assert.NotNull(q.pb2.Image)
+                               MouseUpOn(q.pb2, MouseButtons.Right)
+                               Assert.Equal("", q.pb2.Tag)
+                               Assert.Null(q.pb2.Image)
+                               q.btnExit.PerformClick()
+                           End Sub, Choosing(elsewhere))
+        End Using
+        Assert.True(File.Exists(Path.Combine(folder, "Questions", "Yellow.jpg")))
+    End Sub
+
+    <Fact>
+    Public Sub QuestionChecksCatchTheMistakeAndCancelKeepsTheFile()
+        Dim questions As String = Path.Combine(NewStorage(), "Questions", "SAG3_Questions.txt")
+        Dim before As String = File.ReadAllText(questions)
+        Using main As Form1 = OpenGame()
+            Maintain(main, Sub(q)
+                               q.btnOK.PerformClick()
+                               q.txtQG.Text = "G1"
+                               q.txtQGDescription.Text = "Animals"
+                               q.txtQGTopScore.Text = "30"
+                               q.txtQN.Text = "4"
+                               q.txtQuestion.Text = "Pick one"
+                               q.txtAnswer.Text = "a:b"
+                               q.chkQMulti.Checked = True
+                               q.txtQAnsNo.Text = "0"
+                               q.btnOK.PerformClick()
+                               q.txtQAnsNo.Text = "3"
+                               q.btnOK.PerformClick()
+                               q.chkQMulti.Checked = False
+                               q.txtAnswer.Text = ""
+                               q.txtQAnsNo.Text = "12"
+                               q.btnOK.PerformClick()
+                               q.btnCancel.PerformClick()
+                           End Sub, Reading("Question Group has not been entered"), Reading("Multi choice selected but no nominated answer"),
+                           Reading("Correct Answer does not match"), Reading("Picture file 1 does not exist"), Reading("will not be saved", "Yes"))
+        End Using
+        Assert.Equal(before, File.ReadAllText(questions))
+    End Sub
+
+    <Fact>
+    Public Sub QuestionsFileIsDeletedRestoredBackedUpAndRestoredFromBackup()
+        Dim questions As String = Path.Combine(NewStorage(), "Questions", "SAG3_Questions.txt")
+        Dim original As String = File.ReadAllText(Path.Combine(Path.GetDirectoryName(questions), "SAG3_QuestionsOriginal.txt"))
+        Using main As Form1 = OpenGame()
+            Answering(Sub() main.DeleteQuestionsFileToolStripMenuItem.PerformClick(), Press("Yes"), Reading("File has been deleted"))
+            Assert.False(File.Exists(questions))
+            Answering(Sub() main.RestoreFromOriginalQuestionsToolStripMenuItem.PerformClick(), Press("Yes"), Reading("File has been restored"))
+            Assert.Equal(original, File.ReadAllText(questions))
+            File.WriteAllText(questions, "G5~Backed~0~01~0~Q~A~False~0~::::~")
+            Answering(Sub() main.BackupQuestionsToolStripMenuItem.PerformClick(), Reading("File has been backed up"))
+            File.WriteAllText(questions, "")
+            Answering(Sub() main.RestoreFromLastBackupOfQuestionsToolStripMenuItem.PerformClick(), Press("Yes"), Reading("File has been restored"))
+            Assert.Equal("G5~Backed~0~01~0~Q~A~False~0~::::~", File.ReadAllText(questions))
+        End Using
+    End Sub
+End Class
