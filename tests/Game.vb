@@ -68,6 +68,7 @@ Friend Module Game
                     Function(f) f.Modal AndAlso f.Visible AndAlso Not seen.Contains(f))
                 If dialog Is Nothing Then Return
                 seen.Add(dialog)
+                AddHandler dialog.VisibleChanged, Sub() If Not dialog.Visible Then seen.Remove(dialog)
                 If pending.Count = 0 Then
                     unexpected.Add(dialog.GetType().Name)
                     dialog.DialogResult = DialogResult.Cancel
@@ -89,8 +90,8 @@ Friend Module Game
         Finally
             ticker.Dispose()
         End Try
-        Assert.Empty(failures)
-        Assert.Empty(unexpected)
+        Assert.True(failures.Count = 0, String.Join(vbLf, failures))
+        Assert.True(unexpected.Count = 0, "no answer for " & String.Join(", ", unexpected))
         Assert.Empty(pending)
     End Sub
 
