@@ -124,6 +124,15 @@ Public Class QuestionTests
     End Sub
 
     <Fact>
+    Public Sub QuestionsFileOfTheWrongShapeIsLoadedUpToTheBadLine()
+        glbStorageFolder = NewStorage()
+        File.AppendAllText(Path.Combine(glbStorageFolder, "Questions", "SAG3_Questions.txt"), "G3~Bad~10~01~10~Short line~" & vbCrLf)
+        Answering(Sub() LoadQuestionsTables(), Reading("Question file is not in a valid format"))
+        Assert.Equal(1, DoesGroupExist("G2"))
+        Assert.Equal(9999, DoesGroupExist("G3"))
+    End Sub
+
+    <Fact>
     Public Sub SequentialQuestionsSkipAnsweredAndComeBackToBypassed()
         LoadGroup("G1")
         strQuestionSequence = "S"
