@@ -52,6 +52,7 @@ Friend Module Game
     Sub Answering(ByVal stepToRun As Action, ParamArray answers() As Action(Of Form))
         Dim pending As New Queue(Of Action(Of Form))(answers)
         Dim seen As New List(Of Form)
+        Dim shown As New HashSet(Of Form)
         Dim unexpected As New List(Of String)
         Dim failures As New List(Of String)
         Dim deadline As DateTime = Now.AddSeconds(60)
@@ -68,6 +69,7 @@ Friend Module Game
                     Function(f) f.Modal AndAlso f.Visible AndAlso Not seen.Contains(f))
                 If dialog Is Nothing Then Return
                 seen.Add(dialog)
+                shown.Add(dialog)
                 AddHandler dialog.VisibleChanged, Sub() If Not dialog.Visible Then seen.Remove(dialog)
                 If pending.Count = 0 Then
                     unexpected.Add(dialog.GetType().Name)
@@ -89,6 +91,10 @@ Friend Module Game
             stepToRun()
         Finally
             ticker.Dispose()
+            ' Disposed here, the windows leave nothing for Mono's finalizers to trip over at exit.
+            For Each f As Form In shown
+                f.Dispose()
+            Next
         End Try
         Assert.True(failures.Count = 0, String.Join(vbLf, failures))
         Assert.True(unexpected.Count = 0, "no answer for " & String.Join(", ", unexpected))
