@@ -1,18 +1,10 @@
 Public Class ConfigurationTests
 
-    ''' <summary>Opens Configuration changes from the menu, works in it, then answers the restart question.</summary>
-    Private Shared Sub Configure(ByVal main As Form1, ByVal work As Action(Of frmConfiguration), ByVal restart As String, ParamArray dialogs() As Action(Of Form))
-        Dim answers As New List(Of Action(Of Form)) From {Sub(f) work(DirectCast(f, frmConfiguration))}
-        answers.AddRange(dialogs)
-        answers.Add(Press(restart))
-        Answering(Sub() main.ConfigurationChangesToolStripMenuItem.PerformClick(), answers.ToArray())
-    End Sub
-
     <Fact>
     Public Sub OkWritesTheSetupLineAndTheGameStartsWithIt()
         Dim setup As String = Path.Combine(NewStorage(), "SAG3_Setup.txt")
         Using main As Form1 = OpenGame()
-            Configure(main, Sub(c)
+            FromMenu(Of frmConfiguration)(main.ConfigurationChangesToolStripMenuItem, Sub(c)
                                 c.nudColorsToUse.Value = 2
                                 c.txtIterations.Text = "7"
                                 c.txtButtonSize.Text = "L"
@@ -42,7 +34,7 @@ Public Class ConfigurationTests
         Dim setup As String = Path.Combine(NewStorage(), "SAG3_Setup.txt")
         Dim before As String = File.ReadAllText(setup)
         Using main As Form1 = OpenGame()
-            Configure(main, Sub(c)
+            FromMenu(Of frmConfiguration)(main.ConfigurationChangesToolStripMenuItem, Sub(c)
                                 c.txtIterations.Text = "9"
                                 c.btnCancel.PerformClick()
                             End Sub, "No")
@@ -57,7 +49,7 @@ Public Class ConfigurationTests
         Dim moved As String = Path.Combine(Path.GetTempPath(), "sg3-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(moved)
         Using main As Form1 = OpenGame()
-            Configure(main, Sub(c)
+            FromMenu(Of frmConfiguration)(main.ConfigurationChangesToolStripMenuItem, Sub(c)
                                 c.txtStorageFolder.Text = moved
                                 c.btnOK.PerformClick()
                             End Sub, "No")
@@ -78,7 +70,7 @@ Public Class ConfigurationTests
         File.Copy(Path.Combine(folder, "Background", "Background1.jpg"), Path.Combine(elsewhere, "Beach.jpg"))
         File.Copy(Path.Combine(folder, "Buttons", "BlueButton.jpg"), Path.Combine(elsewhere, "Star.jpg"))
         Using main As Form1 = OpenGame()
-            Configure(main, Sub(c)
+            FromMenu(Of frmConfiguration)(main.ConfigurationChangesToolStripMenuItem, Sub(c)
                                 c.btnAdd.PerformClick()
                                 c.btnAdd1A.PerformClick()
                                 Assert.Equal("Beach.jpg", c.dgv1.Rows(1).Cells(0).Value)

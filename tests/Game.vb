@@ -101,6 +101,17 @@ Friend Module Game
         Assert.Empty(pending)
     End Sub
 
+    ''' <summary>
+    ''' Opens a window from a main-window menu item and works in it; the messages answer the boxes the
+    ''' work brings up, and the last answer goes to the question the main window asks afterwards.
+    ''' </summary>
+    Sub FromMenu(Of T As Form)(ByVal item As ToolStripMenuItem, ByVal work As Action(Of T), ByVal afterwards As String, ParamArray messages() As Action(Of Form))
+        Dim answers As New List(Of Action(Of Form)) From {Sub(f) work(DirectCast(f, T))}
+        answers.AddRange(messages)
+        answers.Add(Press(afterwards))
+        Answering(Sub() item.PerformClick(), answers.ToArray())
+    End Sub
+
     ''' <summary>Presses the window's button that has this text (its ampersand aside).</summary>
     Function Press(ByVal caption As String) As Action(Of Form)
         Return Sub(f) Controls(Of Button)(f).First(Function(b) String.Equals(b.Text.Replace("&", ""), caption, StringComparison.OrdinalIgnoreCase)).PerformClick()

@@ -1,22 +1,11 @@
 Public Class MaintainQuestionsTests
 
-    ''' <summary>
-    ''' Opens Add/Modify questions from the menu and does the work in it; the other answers are for
-    ''' the message boxes the work brings up. The game is not started again afterwards.
-    ''' </summary>
-    Private Shared Sub Maintain(ByVal main As Form1, ByVal work As Action(Of frmQuestions), ParamArray messages() As Action(Of Form))
-        Dim answers As New List(Of Action(Of Form)) From {Sub(f) work(DirectCast(f, frmQuestions))}
-        answers.AddRange(messages)
-        answers.Add(Press("No"))
-        Answering(Sub() main.AddModifyQuestionsToolStripMenuItem.PerformClick(), answers.ToArray())
-    End Sub
-
     <Fact>
     Public Sub NewQuestionInANewGroupIsSavedOnExitWithABackup()
         Dim questions As String = Path.Combine(NewStorage(), "Questions", "SAG3_Questions.txt")
         Dim before As String = File.ReadAllText(questions)
         Using main As Form1 = OpenGame()
-            Maintain(main, Sub(q)
+            FromMenu(Of frmQuestions)(main.AddModifyQuestionsToolStripMenuItem, Sub(q)
                                q.txtQG.Text = "G3"
                                q.txtQGDescription.Text = "Colours"
                                q.txtQGTopScore.Text = "10"
@@ -27,7 +16,7 @@ Public Class MaintainQuestionsTests
                                q.btnOK.PerformClick()
                                Assert.Equal("01 What colour is the sky", q.lstQuestions.Items(0))
                                q.btnExit.PerformClick()
-                           End Sub, Reading("Group does not exist", "Yes"), Reading("Question does not exist", "Yes"))
+                           End Sub, "No", Reading("Group does not exist", "Yes"), Reading("Question does not exist", "Yes"))
         End Using
         Assert.Equal(before, File.ReadAllText(Path.ChangeExtension(questions, "bak")))
         Assert.Contains("G3~Colours~10~01~10~What colour is the sky~Blue~False~0~::::~", File.ReadAllLines(questions))
@@ -37,7 +26,7 @@ Public Class MaintainQuestionsTests
     Public Sub DeletedQuestionAndGroupAreLeftOutOfTheSavedFile()
         Dim questions As String = Path.Combine(NewStorage(), "Questions", "SAG3_Questions.txt")
         Using main As Form1 = OpenGame()
-            Maintain(main, Sub(q)
+            FromMenu(Of frmQuestions)(main.AddModifyQuestionsToolStripMenuItem, Sub(q)
                                q.cboQG.SelectedIndex = 0
                                Assert.Equal("G1", q.txtQG.Text)
                                Assert.Equal(3, q.lstQuestions.Items.Count)
@@ -48,7 +37,7 @@ Public Class MaintainQuestionsTests
                                q.txtQG.Text = "G2"
                                q.btnDeleteGroup.PerformClick()
                                q.btnExit.PerformClick()
-                           End Sub)
+                           End Sub, "No")
         End Using
         Dim lines() As String = File.ReadAllLines(questions)
         Assert.Equal(2, lines.Length)
@@ -63,7 +52,7 @@ Public Class MaintainQuestionsTests
         Directory.CreateDirectory(Path.GetDirectoryName(elsewhere))
         File.Copy(Path.Combine(folder, "Questions", "Red.jpg"), elsewhere)
         Using main As Form1 = OpenGame()
-            Maintain(main, Sub(q)
+            FromMenu(Of frmQuestions)(main.AddModifyQuestionsToolStripMenuItem, Sub(q)
                                MouseUpOn(q.pb2, MouseButtons.Left)
                                Assert.Equal("Yellow.jpg", q.pb2.Tag)
                                Assert.NotNull(q.pb2.Image)
@@ -71,7 +60,7 @@ Public Class MaintainQuestionsTests
                                Assert.Equal("", q.pb2.Tag)
                                Assert.Null(q.pb2.Image)
                                q.btnExit.PerformClick()
-                           End Sub, Choosing(elsewhere))
+                           End Sub, "No", Choosing(elsewhere))
         End Using
         Assert.True(File.Exists(Path.Combine(folder, "Questions", "Yellow.jpg")))
     End Sub
@@ -81,7 +70,7 @@ Public Class MaintainQuestionsTests
         Dim questions As String = Path.Combine(NewStorage(), "Questions", "SAG3_Questions.txt")
         Dim before As String = File.ReadAllText(questions)
         Using main As Form1 = OpenGame()
-            Maintain(main, Sub(q)
+            FromMenu(Of frmQuestions)(main.AddModifyQuestionsToolStripMenuItem, Sub(q)
                                q.btnOK.PerformClick()
                                q.txtQG.Text = "G1"
                                q.txtQGDescription.Text = "Animals"
@@ -99,7 +88,7 @@ Public Class MaintainQuestionsTests
                                q.txtQAnsNo.Text = "12"
                                q.btnOK.PerformClick()
                                q.btnCancel.PerformClick()
-                           End Sub, Reading("Question Group has not been entered"), Reading("Multi choice selected but no nominated answer"),
+                           End Sub, "No", Reading("Question Group has not been entered"), Reading("Multi choice selected but no nominated answer"),
                            Reading("Correct Answer does not match"), Reading("Picture file 1 does not exist"), Reading("will not be saved", "Yes"))
         End Using
         Assert.Equal(before, File.ReadAllText(questions))

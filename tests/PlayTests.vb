@@ -7,6 +7,14 @@ Public Class PlayTests
         main.tmrMove.Interval = 50
     End Sub
 
+    ''' <summary>Plays a fast game until it has ended by itself; the answer is for its end message.</summary>
+    Private Shared Sub PlayToTheEnd(ByVal main As Form1, ByVal endMessage As Action(Of Form))
+        Answering(Sub()
+                      StartFast(main)
+                      RunUntil(Function() Not main.tmrMove.Enabled AndAlso Not main.tmrElapsed.Enabled)
+                  End Sub, endMessage)
+    End Sub
+
     <Fact>
     Public Sub StartShowsTheBackgroundAndMovesTheButtonInsideIt()
         NewStorage()
@@ -71,14 +79,10 @@ Public Class PlayTests
     Public Sub GameWithoutQuestionsEndsAfterTheKeyAppearsIterationsTimes()
         NewStorage(0, "1", 11, " False", 13, "", 14, "False", 31, "2")
         Using main As Form1 = OpenGame()
-            Answering(Sub()
-                          StartFast(main)
-                          RunUntil(Function() Not main.tmrMove.Enabled AndAlso Not main.tmrElapsed.Enabled)
-                      End Sub,
-                      Sub(f)
-                          Assert.Equal("Game has finished.", DirectCast(f, frmEndGame).txtMessage.Text)
-                          f.Close()
-                      End Sub)
+            PlayToTheEnd(main, Sub(f)
+                                   Assert.Equal("Game has finished.", DirectCast(f, frmEndGame).txtMessage.Text)
+                                   f.Close()
+                               End Sub)
             Assert.Equal(2, intCountIterations)
         End Using
     End Sub
@@ -87,10 +91,7 @@ Public Class PlayTests
     Public Sub OutsideOneColourModeEveryMoveCounts()
         NewStorage(7, "False", 11, " False", 13, "", 14, "False", 31, "3")
         Using main As Form1 = OpenGame(lookFor:=False)
-            Answering(Sub()
-                          StartFast(main)
-                          RunUntil(Function() Not main.tmrMove.Enabled AndAlso Not main.tmrElapsed.Enabled)
-                      End Sub, Sub(f) f.Close())
+            PlayToTheEnd(main, Sub(f) f.Close())
             Assert.Equal(3, intCountIterations)
         End Using
     End Sub
