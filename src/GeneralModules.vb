@@ -52,7 +52,7 @@ Module GeneralModules
     Public strButtonPictures(100) As String   'Holds button picture names
 
     Public intCurrentPicture As Integer = 0 'Current picture being used
-    Public intOneColorToUse As Integer = 1
+    Public intOneColorToUse As Integer = 0
     Public intIterations As Integer = 10
     Public intCountIterations As Integer = 0
     Public blnLogResults As Boolean = False

@@ -118,6 +118,24 @@ Public Class ConfigurationTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Without a setup file the game plays with the settings it starts with, which the module's
+    ''' initializer, run again here, sets as at a start of the program.
+    ''' </summary>
+    <Fact>
+    Public Sub DefaultGameLooksForCyanAndAsksAShippedQuestion()
+        File.Delete(Path.Combine(NewStorage(), "SAG3_Setup.txt"))
+        GetType(GeneralModules).TypeInitializer.Invoke(Nothing, Nothing)
+        Using main As Form1 = OpenGame()
+            Assert.Equal("Animals", main.lblQuestionGroup.Text)
+            main.btnStart.PerformClick()
+            RunUntil(Function() main.RoundButton1.Visible)
+            Assert.Equal(Color.Cyan, main.RoundButton1.BackColor)
+            Answering(Sub() main.RoundButton1.PerformClick(), Press("Bypass"))
+            Assert.Equal(1, intSuccessfulButtonClicks)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub SoundsArePlayedChangedRestoredAndDeleted()
         Dim sounds As String = Path.Combine(NewStorage(), "Sounds")

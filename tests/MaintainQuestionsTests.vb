@@ -28,20 +28,20 @@ Public Class MaintainQuestionsTests
         Using main As Form1 = OpenGame()
             FromMenu(Of frmQuestions)(main.AddModifyQuestionsToolStripMenuItem, Sub(q)
                                q.cboQG.SelectedIndex = 0
-                               Assert.Equal("G1", q.txtQG.Text)
+                               Assert.Equal("1", q.txtQG.Text)
                                Assert.Equal(3, q.lstQuestions.Items.Count)
                                q.lstQuestions.SelectedIndex = 1
                                Assert.Equal("Cat:Dog:Cow", q.txtAnswer.Text)
                                q.btnDeleteQuestion.PerformClick()
                                Assert.Equal(2, q.lstQuestions.Items.Count)
-                               q.txtQG.Text = "G2"
+                               q.txtQG.Text = "2"
                                q.btnDeleteGroup.PerformClick()
                                q.btnExit.PerformClick()
                            End Sub, "No")
         End Using
         Dim lines() As String = File.ReadAllLines(questions)
         Assert.Equal(2, lines.Length)
-        Assert.All(lines, Sub(line) Assert.StartsWith("G1~Animals~30~", line))
+        Assert.All(lines, Sub(line) Assert.StartsWith("1~Animals~30~", line))
         Assert.DoesNotContain(lines, Function(line) line.Contains("barks"))
     End Sub
 
@@ -72,7 +72,7 @@ Public Class MaintainQuestionsTests
         Using main As Form1 = OpenGame()
             FromMenu(Of frmQuestions)(main.AddModifyQuestionsToolStripMenuItem, Sub(q)
                                q.btnOK.PerformClick()
-                               q.txtQG.Text = "G1"
+                               q.txtQG.Text = "1"
                                q.txtQGDescription.Text = "Animals"
                                q.txtQGTopScore.Text = "30"
                                q.txtQN.Text = "4"

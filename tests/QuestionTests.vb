@@ -25,7 +25,7 @@ Public Class QuestionTests
 
     <Fact>
     Public Sub TypedAnswerWrongThenShownThenRight()
-        Using main As Form1 = OpenGroup("G2")
+        Using main As Form1 = OpenGroup("2")
             Ask(0, Sub(q)
                        q.txtAnswer.Text = "5"
                        q.btnOK.PerformClick()
@@ -47,7 +47,7 @@ Public Class QuestionTests
 
     <Fact>
     Public Sub MultipleChoiceTakesTheNumberedAnswer()
-        Using main As Form1 = OpenGroup("G1")
+        Using main As Form1 = OpenGroup("1")
             Ask(1, Sub(q)
                        Assert.Equal(3, q.lstChooseOne.Items.Count)
                        q.lstChooseOne.SelectedIndex = 0
@@ -63,7 +63,7 @@ Public Class QuestionTests
 
     <Fact>
     Public Sub PictureAnswerIsTheSetOfClickedPictureNumbers()
-        Using main As Form1 = OpenGroup("G1")
+        Using main As Form1 = OpenGroup("1")
             Ask(2, Sub(q)
                        Assert.NotNull(q.pb1.Image)
                        Assert.Equal("Green.jpg", q.pb3.Tag)
@@ -84,18 +84,18 @@ Public Class QuestionTests
 
     <Fact>
     Public Sub BypassLeavesTheQuestionUnanswered()
-        Using main As Form1 = OpenGroup("G2")
+        Using main As Form1 = OpenGroup("2")
             Ask(1, Sub(q) q.btnBypass.PerformClick())
             Assert.True(QOneGrp(1).Bypassed)
             Assert.True(blnBypassQuestionUsed)
-            Assert.Equal("G2", QOneGrp(1).Group)
+            Assert.Equal("2", QOneGrp(1).Group)
             Assert.Equal(0, intCurrentScore)
         End Using
     End Sub
 
     <Fact>
     Public Sub AnsweringEveryQuestionEndsTheGame()
-        Using main As Form1 = OpenGroup("G2")
+        Using main As Form1 = OpenGroup("2")
             Answering(Sub() HitKey(main), Answer("4"))
             Answering(Sub() HitKey(main), Answer("9"), Reading("All questions have been answered"), Press("Ok"), Typing(""), Sub(f) f.Close())
             Assert.True(blnNoMoreQuestions)
@@ -108,7 +108,7 @@ Public Class QuestionTests
 
     <Fact>
     Public Sub NoQuestionLeftSaysSo()
-        Using main As Form1 = OpenGroup("G2")
+        Using main As Form1 = OpenGroup("2")
             QOneGrp(0).Group = "ZZZZZ"
             QOneGrp(1).Group = "ZZZZZ"
             Answering(Sub() Call New frmAskQuestions().ShowDialog(), Reading("No more questions"))
@@ -128,13 +128,13 @@ Public Class QuestionTests
         glbStorageFolder = NewStorage()
         File.AppendAllText(Path.Combine(glbStorageFolder, "Questions", "SAG3_Questions.txt"), "G3~Bad~10~01~10~Short line~" & vbCrLf)
         Answering(Sub() LoadQuestionsTables(), Reading("Question file is not in a valid format"))
-        Assert.Equal(1, DoesGroupExist("G2"))
+        Assert.Equal(1, DoesGroupExist("2"))
         Assert.Equal(9999, DoesGroupExist("G3"))
     End Sub
 
     <Fact>
     Public Sub SequentialQuestionsSkipAnsweredAndComeBackToBypassed()
-        LoadGroup("G1")
+        LoadGroup("1")
         strQuestionSequence = "S"
         blnBypassQuestionUsed = False
         intNextQuestion = 0
@@ -156,7 +156,7 @@ Public Class QuestionTests
 
     <Fact>
     Public Sub RandomQuestionsTakeOnlyUnansweredOnes()
-        LoadGroup("G1")
+        LoadGroup("1")
         strQuestionSequence = "R"
         Assert.InRange(LocateNextQuestion(False), 0, 2)
         QOneGrp(0).Group = "ZZZZZ"
@@ -170,14 +170,14 @@ Public Class QuestionTests
 
     <Fact>
     Public Sub GroupsAndQuestionsAreFoundOrTheFirstFreeSlotIsGiven()
-        LoadGroup("G1")
-        Assert.Equal(0, DoesGroupExist(" G1 "))
-        Assert.Equal(1, DoesGroupExist("G2"))
+        LoadGroup("1")
+        Assert.Equal(0, DoesGroupExist(" 1 "))
+        Assert.Equal(1, DoesGroupExist("2"))
         Assert.Equal(9999, DoesGroupExist("G9"))
         Assert.Equal(2, DoesGroupExist("ZZZZZ"))
         Using questions As New frmQuestions
-            Assert.Equal(2, questions.DoesQuestionExist("G1", 3))
-            Assert.Equal(9999, questions.DoesQuestionExist("G1", 9))
+            Assert.Equal(2, questions.DoesQuestionExist("1", 3))
+            Assert.Equal(9999, questions.DoesQuestionExist("1", 9))
             Assert.Equal(5, questions.DoesQuestionExist("ZZZZZ", 0))
         End Using
     End Sub
