@@ -363,6 +363,7 @@ Module GeneralModules
         Dim intSearchCounter As Integer = 0
         Dim blnLocated As Boolean = False
         Dim intSaveNextQuestionNo As Integer = 0
+        Dim blnStartedOver As Boolean = False
         '
         ' This routine reads a function that determines the question location
         '
@@ -419,7 +420,8 @@ Module GeneralModules
                 Do Until blnLocated
                     intSearchCounter = intSearchCounter + 1
                     If intSearchCounter >= 500 Then
-                        If blnBypassQuestionUsed Then
+                        If blnBypassQuestionUsed And Not blnStartedOver Then
+                            blnStartedOver = True
                             intSearchCounter = 0
                             intNextQuestion = -1
                             If passQueryOnly = False Then

@@ -155,6 +155,18 @@ Public Class QuestionTests
     End Sub
 
     <Fact>
+    Public Sub SearchAfterTheLastAnswerEndsAlthoughAQuestionWasBypassed()
+        LoadGroup("2")
+        strQuestionSequence = "S"
+        QOneGrp(0).Group = "ZZZZZ"
+        QOneGrp(1).Group = "ZZZZZ"
+        blnBypassQuestionUsed = True
+        Dim search As Threading.Tasks.Task(Of Integer) = Threading.Tasks.Task.Run(Function() LocateNextQuestion(True))
+        Assert.True(search.Wait(10000), "the search goes on for ever")
+        Assert.Equal(9999, search.Result)
+    End Sub
+
+    <Fact>
     Public Sub RandomQuestionsTakeOnlyUnansweredOnes()
         LoadGroup("1")
         strQuestionSequence = "R"
