@@ -531,6 +531,7 @@ Public Class frmConfiguration
             img = Nothing
             ' This runs only after every colour and sequence global above has been refreshed.
             BuildRandomColors()
+            Get_Pictures()
             ''Keep a setting  Therefore even if setup file deleted
             SaveSetting(DecodeProductCode(glbProductCode), "Config", "Folder", glbStorageFolder)
         Catch ex As Exception

@@ -89,6 +89,24 @@ Public Class ConfigurationTests
     End Sub
 
     <Fact>
+    Public Sub BackgroundAddedOnTheScreenIsShownWhenTheGameStartsAfterOk()
+        Dim folder As String = NewStorage()
+        Dim beach As String = Path.Combine(Path.GetTempPath(), "sg3-" & Guid.NewGuid().ToString("N") & ".jpg")
+        File.Copy(Path.Combine(folder, "Background", "Background1.jpg"), beach)
+        Using main As Form1 = OpenGame()
+            FromMenu(Of frmConfiguration)(main.ConfigurationChangesToolStripMenuItem, Sub(c)
+                                c.btnAdd.PerformClick()
+                                c.dgv1.ClearSelection()
+                                c.dgv1.Rows(0).Selected = True
+                                c.btnDelete.PerformClick()
+                                c.btnOK.PerformClick()
+                            End Sub, "Yes", Choosing(beach))
+            Assert.Equal(Path.GetFileName(beach), strPictures(0))
+            Assert.NotNull(main.pb1.Image)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub PasswordGuardsConfigurationAndQuestions()
         Dim setup As String = Path.Combine(NewStorage(30, "pw"), "SAG3_Setup.txt")
         Dim before As String = File.ReadAllText(setup)
