@@ -42,7 +42,7 @@ Public Class frmSounds
                     If OFD1.ShowDialog() = DialogResult.OK Then
                         ' Picking the stored file itself is refused, because the delete below
                         ' would remove the only copy before it could be copied.
-                        If OFD1.FileName = glbStorageFolder & "\Sounds\" & dgv1.Rows(e.RowIndex).Cells(5).Value Then
+                        If OFD1.FileName = (glbStorageFolder & "\Sounds\" & dgv1.Rows(e.RowIndex).Cells(5).Value).Replace("\", IO.Path.DirectorySeparatorChar) Then
                             MsgBox("File name has not been changed")
                             Exit Sub
                         End If

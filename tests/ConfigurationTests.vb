@@ -178,6 +178,19 @@ Public Class ConfigurationTests
     End Sub
 
     <Fact>
+    Public Sub PickingTheStoredSoundItselfKeepsIt()
+        Dim correct As String = Path.Combine(NewStorage(), "Sounds", "correct.wav")
+        Using main As Form1 = OpenGame()
+            Answering(Sub() main.ChangeSoundsUsedToolStripMenuItem.PerformClick(),
+                      Sub(f)
+                          ClickCell(DirectCast(f, frmSounds).dgv1, 2, 0)
+                          DirectCast(f, frmSounds).btnClose.PerformClick()
+                      End Sub, Choosing(correct), Reading("File name has not been changed"))
+        End Using
+        Assert.True(File.Exists(correct))
+    End Sub
+
+    <Fact>
     Public Sub ResultsListsTheLoggedGames()
         Dim results As String = Path.Combine(NewStorage(), "SAG3_Results.txt")
         File.WriteAllText(results, "Ann~1/2/2026 10:00:00~12.345~20~Sums~2~20~2~1~2~2~0~" & vbCrLf & "Bob~1/3/2026 11:00:00~8~0~~0~0~0~3~1~0~0~" & vbCrLf)
