@@ -512,7 +512,7 @@ Public Class Form1
             If blnOneColorOnly Then
                 ' In one-colour mode only appearances of the target colour or picture count
                 ' towards intIterations; in other modes every move counts.
-                If Not (blnPictureRandom(intClrCount)) Then
+                If RoundButton1.Tag = "" Then
                     If RoundButton1.BackColor = clrBackColor(intOneColorToUse) Then
 
                         'if button has been created with this color, count it as one it has tro look for

@@ -88,6 +88,15 @@ Public Class PlayTests
     End Sub
 
     <Fact>
+    Public Sub SequenceWithAPictureKeyEndsAfterThePictureAppearsIterationsTimes()
+        NewStorage(0, "2", 8, "2", 11, " False", 13, "", 14, "False", 17, "S", 19, "True", 25, "BlueButton.jpg", 31, "2")
+        Using main As Form1 = OpenGame()
+            PlayToTheEnd(main, Sub(f) f.Close())
+            Assert.Equal(2, intCountIterations)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub OutsideOneColourModeEveryMoveCounts()
         NewStorage(7, "False", 11, " False", 13, "", 14, "False", 31, "3")
         Using main As Form1 = OpenGame(lookFor:=False)
