@@ -31,6 +31,8 @@ Public Class StartTests
     Public Sub SetupFileOfTheWrongShapeIsDeletedAtStart()
         Dim folder As String = NewStorage()
         File.WriteAllText(Path.Combine(folder, "SAG3_Setup.txt"), "6,1,2")
+        ' The settings kept are those of the test before; this one asks for the look-for window.
+        blnOneColorOnly = True
         Dim main As New Form1
         Answering(Sub() main.Show(), Reading("Setup Screen File invalid format"), Press("Ok"))
         main.Dispose()
