@@ -22,4 +22,16 @@ Public Class MyVerticalProgressBar
         End Get
     End Property
 
+    '_____________________________________________________________________________________________
+    ' Cet attribut dessine la valeur en barre qui monte du bas, là où le style vertical n'est pas
+    ' appliqué (Windows peint sa barre native sans appeler OnPaint ; Value la fait redessiner)
+    '_____________________________________________________________________________________________
+    Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
+        Dim hauteur As Integer = CInt(Height * (Value - Minimum) / Math.Max(1, Maximum - Minimum))
+        e.Graphics.Clear(BackColor)
+        Using pinceau As New SolidBrush(ForeColor)
+            e.Graphics.FillRectangle(pinceau, 0, Height - hauteur, Width, hauteur)
+        End Using
+    End Sub
+
 End Class

@@ -50,18 +50,23 @@ Public Class StartTests
         End Using
     End Sub
 
-    Private Class Bar
-        Inherits MyVerticalProgressBar
-        Public ReadOnly Property WindowStyle As Integer
-            Get
-                Return CreateParams.Style
-            End Get
-        End Property
-    End Class
+    ''' <summary>How many points of the bar's middle column, drawn as it shows, have its fill colour.</summary>
+    Private Shared Function FillHeight(ByVal bar As MyVerticalProgressBar) As Integer
+        Using picture As New Bitmap(bar.Width, bar.Height)
+            bar.DrawToBitmap(picture, New Rectangle(Point.Empty, bar.Size))
+            Return Enumerable.Range(0, bar.Height).Count(Function(y) picture.GetPixel(bar.Width \ 2, y).ToArgb() = bar.ForeColor.ToArgb())
+        End Using
+    End Function
 
     <Fact>
-    Public Sub ProgressBarIsVertical()
-        Assert.Equal(&H4, New Bar().WindowStyle And &H4)
+    Public Sub ProgressBarFillRisesWithItsValue()
+        Using window As New Form, bar As New MyVerticalProgressBar With {.Size = New Size(40, 300), .Maximum = 100, .Value = 30}
+            window.Controls.Add(bar)
+            window.Show()
+            Assert.InRange(FillHeight(bar), 85, 95)
+            bar.Value = 70
+            Assert.InRange(FillHeight(bar), 205, 215)
+        End Using
     End Sub
 
     Private Shared Function Shortcut() As String
