@@ -85,9 +85,6 @@ Public Class Form1
                 ' The folder is saved only after the initial copy, so later starts take the Else
                 ' branch and never copy the shipped files over the player's own edits.
                 SaveSetting(ProductCode, "Config", "Folder", glbStorageFolder)
-
-                'indicate folder has been configured
-                blnSetupFolder = True
             End If
 
         Else

@@ -22,6 +22,25 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub FirstStartInAFolderThatCannotBeWrittenAsksForAnother()
+        glbProgramDataFolder = Path.Combine(Path.GetTempPath(), "sg3-" & Guid.NewGuid().ToString("N"))
+        ' A folder named test.txt stops the write check, as a folder of another user's would.
+        Directory.CreateDirectory(Path.Combine(glbProgramDataFolder, "SimpleGame3", "test.txt"))
+        SaveSetting("SimpleGame3", "Config", "Folder", "*")
+        Dim other As String = Path.Combine(glbProgramDataFolder, "Other")
+        Directory.CreateDirectory(other)
+        Dim pickOther As Action(Of Form) = Sub(f)
+                                               DirectCast(f, frmConfiguration).txtStorageFolder.Text = other
+                                               DirectCast(f, frmConfiguration).btnOK.PerformClick()
+                                           End Sub
+        Dim main As New Form1
+        Answering(Sub() main.Show(), Reading("does not have permissions"), pickOther, Press("Ok"))
+        main.Dispose()
+        Assert.Equal(other, GetSetting("SimpleGame3", "Config", "Folder", "*"))
+        Assert.True(File.Exists(Path.Combine(other, "Questions", "SAG3_Questions.txt")))
+    End Sub
+
+    <Fact>
     Public Sub ProductCodeNamesTheProductAndAnUnknownCodeStaysAsItIs()
         Assert.Equal("SimpleGame3", DecodeProductCode("S3"))
         Assert.Equal("Q7", DecodeProductCode("Q7"))
