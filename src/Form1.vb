@@ -958,9 +958,9 @@ Public Class Form1
         If MsgBox("If you continue you will restore all question groups and questions to the last backup of the question file." & vbNewLine &
                   "Are you sure you want to restore question file", vbYesNo) = vbYes Then
 
-            'delete questions file
+            'delete questions file, if there is a backup to take its place
             Try
-                System.IO.File.Delete(glbStorageFolder & "\Questions\SAG3_Questions.txt")
+                If System.IO.File.Exists(glbStorageFolder & "\Questions\SAG3_QuestionsBackup.txt") Then System.IO.File.Delete(glbStorageFolder & "\Questions\SAG3_Questions.txt")
             Catch ex As Exception
             End Try
 
@@ -969,6 +969,7 @@ Public Class Form1
                 System.IO.File.Copy(glbStorageFolder & "\Questions\SAG3_QuestionsBackup.txt", glbStorageFolder & "\Questions\SAG3_Questions.txt")
                 MsgBox("File has been restored")
             Catch ex As Exception
+                MsgBox("File has not been restored. Error = " & ex.Message)
             End Try
         End If
     End Sub
@@ -1017,9 +1018,9 @@ Public Class Form1
                   "Are you sure you want to restore the configuration file", vbYesNo) = vbYes Then
 
 
-            'delete the configuaration file
+            'delete the configuaration file, if there is a backup to take its place
             Try
-                System.IO.File.Delete(glbStorageFolder & "\SAG3_Setup.txt")
+                If System.IO.File.Exists(glbStorageFolder & "\SAG3_SetupBackup.txt") Then System.IO.File.Delete(glbStorageFolder & "\SAG3_Setup.txt")
             Catch ex As Exception
             End Try
 
@@ -1028,6 +1029,7 @@ Public Class Form1
                 System.IO.File.Copy(glbStorageFolder & "\SAG3_SetupBackup.txt", glbStorageFolder & "\SAG3_Setup.txt")
                 MsgBox("File has been restored")
             Catch ex As Exception
+                MsgBox("File has not been restored. Error = " & ex.Message)
             End Try
         End If
     End Sub

@@ -103,6 +103,9 @@ Public Class MaintainQuestionsTests
             Assert.False(File.Exists(questions))
             Answering(Sub() main.RestoreFromOriginalQuestionsToolStripMenuItem.PerformClick(), Press("Yes"), Reading("File has been restored"))
             Assert.Equal(original, File.ReadAllText(questions))
+            ' Before any backup, restoring from it keeps the file and says so.
+            Answering(Sub() main.RestoreFromLastBackupOfQuestionsToolStripMenuItem.PerformClick(), Press("Yes"), Reading("File has not been restored"))
+            Assert.Equal(original, File.ReadAllText(questions))
             File.WriteAllText(questions, "G5~Backed~0~01~0~Q~A~False~0~::::~")
             Answering(Sub() main.BackupQuestionsToolStripMenuItem.PerformClick(), Reading("File has been backed up"))
             File.WriteAllText(questions, "")
