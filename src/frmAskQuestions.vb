@@ -117,12 +117,12 @@ Public Class frmAskQuestions
         Dim strMulti() As String = Split(txtCorrectAnswer.Text, ":")
         lblCorrect.Text = ""
         ' This branch runs only while txtCorrectAnswer still holds the whole colon-separated list,
-        ' that is, before any list pick. A pick replaces the text with one item, so OK then takes
-        ' the single-answer comparison.
+        ' that is, before any list pick, and the typed answer must then be the nominated choice. A
+        ' pick replaces the text with one item, so OK then takes the single-answer comparison.
         If strMulti.Length > 1 Then
 
             For intAnswer = 0 To strMulti.Length - 1
-                If LCase(Trim(txtCorrectAnswer.Text)) = LCase(Trim(strMulti(intAnswer))) Then
+                If LCase(Trim(txtAnswer.Text)) = LCase(Trim(strMulti(intAnswer))) And intAnswer = QOneGrp(intQuestion).AnswerNo - 1 Then
                     lblCorrect.Text = "Correct"
                     intCorrectlyAnswered = intCorrectlyAnswered + 1
                     Try

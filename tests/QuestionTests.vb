@@ -58,6 +58,16 @@ Public Class QuestionTests
                    End Sub)
             Assert.Equal(10, intCurrentScore)
             Assert.Equal("ZZZZZ", QOneGrp(1).Group)
+            ' A choice typed without a pick counts only when it is the nominated one.
+            QOneGrp(1).Group = "1"
+            Ask(1, Sub(q)
+                       q.txtAnswer.Text = "Cat"
+                       q.btnOK.PerformClick()
+                       Assert.Equal("Not Correct", q.lblCorrect.Text)
+                       q.txtAnswer.Text = " dog "
+                       q.btnOK.PerformClick()
+                   End Sub)
+            Assert.Equal(20, intCurrentScore)
         End Using
     End Sub
 
