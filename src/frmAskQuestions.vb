@@ -47,10 +47,10 @@ Public Class frmAskQuestions
         pb5.Image = Nothing
         ToolTip1.SetToolTip(pb5, "")
 
-        ' Position in the colon list decides the slot. An empty entry leaves its slot hidden but
-        ' still uses up its number. Entries after the fifth match no Case.
+        ' Position in the colon list decides the slot. An empty entry, or one whose file is gone,
+        ' leaves its slot hidden but still uses up its number. Entries after the fifth match no Case.
         For intPix As Integer = 0 To arrImages.Length - 1
-            If Trim(arrImages(intPix)).Length > 0 Then
+            If Trim(arrImages(intPix)).Length > 0 AndAlso IO.File.Exists(glbStorageFolder & "\Questions\" & Trim(arrImages(intPix))) Then
                 blnPictures = True
                 strPath = Trim(arrImages(intPix))
                 imgPic = Image.FromFile((glbStorageFolder & "\Questions\" & strPath).Replace("\", IO.Path.DirectorySeparatorChar))

@@ -350,7 +350,7 @@ ChkQuestion:
         ' Position X of the stored picture list maps to box X+1. This is the same order used when
         ' saving, so the correct answer digits still point at the right pictures.
         For X = 0 To strA1.Length - 1
-            If Trim(strA1(X)).Length > 0 Then
+            If Trim(strA1(X)).Length > 0 AndAlso File.Exists(glbStorageFolder & "\Questions\" & Trim(strA1(X))) Then
                 strWork = Trim(strA1(X))
                 Dim imgOri As System.Drawing.Image = System.Drawing.Image.FromFile((glbStorageFolder & "\Questions\" & strWork).Replace("\", IO.Path.DirectorySeparatorChar))
                 Select Case X

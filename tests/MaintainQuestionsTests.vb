@@ -51,8 +51,13 @@ Public Class MaintainQuestionsTests
         Dim elsewhere As String = Path.Combine(Path.GetTempPath(), "sg3-" & Guid.NewGuid().ToString("N"), "Yellow.jpg")
         Directory.CreateDirectory(Path.GetDirectoryName(elsewhere))
         File.Copy(Path.Combine(folder, "Questions", "Red.jpg"), elsewhere)
+        File.Delete(Path.Combine(folder, "Questions", "Blue.jpg"))
         Using main As Form1 = OpenGame()
             FromMenu(Of frmQuestions)(main.AddModifyQuestionsToolStripMenuItem, Sub(q)
+                               q.cboQG.SelectedIndex = 0
+                               q.lstQuestions.SelectedIndex = 2
+                               Assert.Equal("Red.jpg", q.pb1.Tag)
+                               Assert.Null(q.pb2.Image)
                                MouseUpOn(q.pb2, MouseButtons.Left)
                                Assert.Equal("Yellow.jpg", q.pb2.Tag)
                                Assert.NotNull(q.pb2.Image)

@@ -74,8 +74,10 @@ Public Class QuestionTests
     <Fact>
     Public Sub PictureAnswerIsTheSetOfClickedPictureNumbers()
         Using main As Form1 = OpenGroup("1")
+            File.Delete(Path.Combine(glbStorageFolder, "Questions", "Blue.jpg"))
             Ask(2, Sub(q)
                        Assert.NotNull(q.pb1.Image)
+                       Assert.Null(q.pb2.Image)
                        Assert.Equal("Green.jpg", q.pb3.Tag)
                        ClickOn(q.pb1)
                        q.btnOK.PerformClick()
