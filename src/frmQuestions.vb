@@ -97,10 +97,11 @@ Public Class frmQuestions
         If Len(strError) = 0 AndAlso _
             ((strOrigDescription <> txtQGDescription.Text) Or (strOrigTopScore <> txtQGTopScore.Text)) Then
             X = 0
+            ' With no question number, a group that is not there yet takes the first empty slot.
             For X = 0 To 100
                 strChoice = Split(QGT(X), "~")
-                If strChoice(0) = Trim(txtQG.Text) Then
-                    QGT(X) = strChoice(0) & "~" & txtQGDescription.Text & "~" & txtQGTopScore.Text
+                If strChoice(0) = Trim(txtQG.Text) Or (strChoice(0) = "ZZZZZ" And Len(Trim(txtQN.Text)) = 0) Then
+                    QGT(X) = Trim(txtQG.Text) & "~" & txtQGDescription.Text & "~" & txtQGTopScore.Text
                     blnChanged = True
                     Exit For
                 End If

@@ -6,6 +6,10 @@ Public Class MaintainQuestionsTests
         Dim before As String = File.ReadAllText(questions)
         Using main As Form1 = OpenGame()
             FromMenu(Of frmQuestions)(main.AddModifyQuestionsToolStripMenuItem, Sub(q)
+                               q.txtQG.Text = "G4"
+                               q.txtQGDescription.Text = "Birds"
+                               q.btnOK.PerformClick()
+                               Assert.Contains("G4~Birds~0", QGT)
                                q.txtQG.Text = "G3"
                                q.txtQGDescription.Text = "Colours"
                                q.txtQGTopScore.Text = "10"
