@@ -131,6 +131,7 @@ ChkQuestion:
             Else
 
                 txtQN.Text = UCase(txtQN.Text)
+                strError = strError & "Question number must be numeric" & vbCrLf
             End If
 
         End If

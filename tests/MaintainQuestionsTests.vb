@@ -96,9 +96,14 @@ Public Class MaintainQuestionsTests
                                q.txtAnswer.Text = ""
                                q.txtQAnsNo.Text = "12"
                                q.btnOK.PerformClick()
+                               q.txtQN.Text = "a"
+                               q.txtAnswer.Text = "b"
+                               q.txtQAnsNo.Text = "0"
+                               q.btnOK.PerformClick()
                                q.btnCancel.PerformClick()
                            End Sub, "No", Reading("Question Group has not been entered"), Reading("Multi choice selected but no nominated answer"),
-                           Reading("Correct Answer does not match"), Reading("Picture file 1 does not exist"), Reading("will not be saved", "Yes"))
+                           Reading("Correct Answer does not match"), Reading("Picture file 1 does not exist"), Reading("Question number must be numeric"),
+                           Reading("will not be saved", "Yes"))
         End Using
         Assert.Equal(before, File.ReadAllText(questions))
     End Sub
