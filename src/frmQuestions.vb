@@ -421,7 +421,7 @@ ChkQuestion:
         Next
         'Resort the table
         System.Array.Sort(QGT)
-        For X = 0 To 100
+        For X = 0 To 1000
             strStuff = Split(QQT(X), "~")
             If Trim(strStuff(0)) = Trim(txtQG.Text) Then
                 'then delete it
@@ -444,7 +444,7 @@ ChkQuestion:
         If IsNumeric(txtQN.Text) Then
             Dim X As Integer = 0
             Dim strStuff() As String
-            For X = 0 To 100
+            For X = 0 To 1000
                 strStuff = Split(QQT(X), "~")
                 ' The stored number is compared numerically with the typed one, so "07" matches
                 ' "7".

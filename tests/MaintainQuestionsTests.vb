@@ -29,8 +29,13 @@ Public Class MaintainQuestionsTests
     <Fact>
     Public Sub DeletedQuestionAndGroupAreLeftOutOfTheSavedFile()
         Dim questions As String = Path.Combine(NewStorage(), "Questions", "SAG3_Questions.txt")
+        ' Group 9 fills the question table past slot 100, where its last question lies.
+        File.AppendAllLines(questions, Enumerable.Range(1, 99).Select(Function(n) "9~Many~0~" & n.ToString("00") & "~0~Q~A~False~0~::::~"))
         Using main As Form1 = OpenGame()
             FromMenu(Of frmQuestions)(main.AddModifyQuestionsToolStripMenuItem, Sub(q)
+                               q.txtQG.Text = "9"
+                               q.txtQN.Text = "99"
+                               q.btnDeleteQuestion.PerformClick()
                                q.cboQG.SelectedIndex = 0
                                Assert.Equal("1", q.txtQG.Text)
                                Assert.Equal(3, q.lstQuestions.Items.Count)
@@ -44,9 +49,10 @@ Public Class MaintainQuestionsTests
                            End Sub, "No")
         End Using
         Dim lines() As String = File.ReadAllLines(questions)
-        Assert.Equal(2, lines.Length)
-        Assert.All(lines, Sub(line) Assert.StartsWith("1~Animals~30~", line))
-        Assert.DoesNotContain(lines, Function(line) line.Contains("barks"))
+        Assert.Equal(2, lines.Count(Function(line) line.StartsWith("1~Animals~30~")))
+        Assert.Equal(98, lines.Count(Function(line) line.StartsWith("9~Many~0~")))
+        Assert.Equal(100, lines.Length)
+        Assert.DoesNotContain(lines, Function(line) line.Contains("barks") OrElse line.StartsWith("9~Many~0~99~"))
     End Sub
 
     <Fact>
