@@ -325,7 +325,8 @@ ChkQuestion:
         Dim X As Integer = 0
         Dim strWork As String
         ' List items are "number question", so the first space-separated token is the question
-        ' number.
+        ' number. Clearing the list leaves no selection.
+        If lstQuestions.SelectedIndex < 0 Then Exit Sub
         strStuff = Split(lstQuestions.Items(lstQuestions.SelectedIndex), " ")
         txtQN.Text = Trim(strStuff(0))
         'Get the rest of the details from the question in the correct group
