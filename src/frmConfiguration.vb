@@ -416,11 +416,11 @@ Public Class frmConfiguration
         ''This button can be proceeded by a single picture or a single color
         ''There is NO last button for this version
         ''only a single button, either colour or picture, is available for clicking
-        If chkOneColorOnly.Checked = True Then
-            ' The one-colour number is 1-based. Non-numeric text, or a number above the colour
-            ' count, falls back to "1".
+        If chkOneColorOnly.Checked = True Or Not IsNumeric(txtOneColorToUse.Text) Then
+            ' The one-colour number is 1-based. Non-numeric text, even with one-colour mode off, or
+            ' a number outside 1 to the colour count, falls back to "1".
             If IsNumeric(txtOneColorToUse.Text) Then
-                If CInt(txtOneColorToUse.Text) > nudColorsToUse.Value() Then
+                If CInt(txtOneColorToUse.Text) > nudColorsToUse.Value() Or CInt(txtOneColorToUse.Text) < 1 Then
                     txtOneColorToUse.Text = "1"
                 End If
             Else

@@ -10,6 +10,8 @@ Public Class ConfigurationTests
                                 c.txtButtonSize.Text = "L"
                                 c.txtColorSequence.Text = "S"
                                 c.chkLogResults.Checked = False
+                                c.chkOneColorOnly.Checked = False
+                                c.txtOneColorToUse.Text = ""
                                 ClickCell(c.dgv2, 3, 1)
                                 Assert.True(c.lstImages.Visible)
                                 c.lstImages.SelectedItem = "RedButton.jpg"
@@ -18,7 +20,7 @@ Public Class ConfigurationTests
                             End Sub, "Yes")
             Dim fields() As String = File.ReadAllText(setup).Split(","c)
             Assert.Equal(32, fields.Length)
-            Assert.Equal({"2", "L", "R", "S", "True"}, {fields(0), fields(15), fields(16), fields(17), fields(19)})
+            Assert.Equal({"2", "False", "1", "L", "R", "S", "True"}, {fields(0), fields(7), fields(8), fields(15), fields(16), fields(17), fields(19)})
             Assert.Equal({"RedButton.jpg", "7"}, {fields(25), fields(31)})
             Assert.Equal(7, intIterations)
             Assert.False(blnLogResults)
