@@ -247,6 +247,7 @@ Public Class Form1
                             Case "L"
                                 imgPictures(intCounter) = ResizeImage(frmImageToBeResized, 280, 280)
                         End Select
+                        frmImageToBeResized.Dispose()
                     Else
                         blnUsePictures(intCounter) = False
                     End If
@@ -340,6 +341,7 @@ Public Class Form1
                         'change pb1 to picture box
                         retVal = mciSendString("close movie", 0, 0, 0)
                         pb1.SendToBack()
+                        If pb1.Image IsNot Nothing Then pb1.Image.Dispose()
                         pb1.Image = Nothing
                         pb1.SizeMode = PictureBoxSizeMode.StretchImage
                         pb1.BackgroundImageLayout = ImageLayout.Tile

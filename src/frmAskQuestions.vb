@@ -86,6 +86,7 @@ Public Class frmAskQuestions
                         pb5.Visible = True
                         lbl5.Visible = True
                 End Select
+                imgPic.Dispose()
 
             End If
         Next

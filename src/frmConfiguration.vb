@@ -188,6 +188,7 @@ Public Class frmConfiguration
                                 ' or 280 pixels square for S, M or L.
                                 dgv2.Rows(i).Cells(3).Value = ResizeImage(img, 40, 40)
                                 dgv2.Rows(i).Cells(4).Value = strSetupValues(i + 24)
+                                img.Dispose()
                                 img = Nothing
                                 ''superfluous code for completeness. This is normally done after game returns, but can't be done for first time
                                 imgPicturesFileName(i) = strSetupValues(i + 24)
@@ -202,6 +203,7 @@ Public Class frmConfiguration
                                     Case "L"
                                         imgPictures(i) = ResizeImage(img, 280, 280)
                                 End Select
+                                img.Dispose()
                             Else    ''the picture has been deleted while doing a config review
                                 ' The file named in the setup line no longer exists in Buttons, so
                                 ' the row falls back to having no picture.
@@ -519,6 +521,7 @@ Public Class frmConfiguration
                             Case "L"
                                 imgPictures(i) = ResizeImage(img, 280, 280)
                         End Select
+                        img.Dispose()
                     Else
                         imgPictures(i) = Nothing
                         imgPicturesFileName(i) = ""
@@ -794,6 +797,7 @@ Public Class frmConfiguration
             dgv2.Rows(intListImage).Cells(3).Value = ResizeImage(img, 40, 40)
             ' Only the grid changes here. The globals take the new picture when OK is pressed.
             dgv2.Rows(intListImage).Cells(4).Value = lstImages.SelectedItem
+            img.Dispose()
             img = Nothing
             dgv2.CurrentCell = dgv2.Rows(0).Cells(0)       ''stops warning message about object reference
             dgv2.BeginEdit(True)
