@@ -349,6 +349,7 @@ Public Class frmConfiguration
                 For Each dra1 In diar2
                     If LCase(dra1.Extension) = ".jpg" Or _
                            LCase(dra1.Extension) = ".wav" Or _
+                           LCase(dra1.Extension) = ".wmv" Or _
                            LCase(dra1.Extension) = ".avi" Then
                         Try
                             File.Copy(dra1.FullName, txtStorageFolder.Text & "\Background\" & dra1.Name)
