@@ -1,7 +1,6 @@
 Imports System.IO
 
 Public Class Form1
-    Public Property Region As Region
     Dim filename As String
     Dim retVal As Integer
     Dim FileInput As String
@@ -440,7 +439,6 @@ Public Class Form1
             Stop_Game()
             Return
         End If
-        Dim strPlay As String = ""
 
         ' The timer is held off while the button is moved, and re-armed at the end with the
         ' current speed; for example, dblSeconds = 1.5 gives a 1500 ms interval.
@@ -496,7 +494,6 @@ Public Class Form1
                     'set up pictures if we have it set up and are using them
                     RoundButton1.Image = imgImageRandom(intClrCount)
                     RoundButton1.Tag = imgImageFilenameRandom(intClrCount)
-                    strPlay = RoundButton1.Tag
 
                 End If
 
@@ -521,7 +518,6 @@ Public Class Form1
                         End If
                     End If
                 Else
-                    strPlay &= "*****" & RoundButton1.Tag
                     'if button has been created with this picture, count it as one it has to look for
                     If RoundButton1.Tag = imgPicturesFileName(intOneColorToUse) Then
                         intCountIterations = intCountIterations + 1

@@ -178,7 +178,6 @@ Module GeneralModules
         '
         Dim DG As New ColorDialog
         Dim passColor As Color
-        Dim passColor2 As Color
         '
         'BackColor
         '

@@ -80,7 +80,6 @@ Public Class frmQuestions
     Private Sub btnOK_Click(sender As Object, e As EventArgs) Handles btnOK.Click
         Dim strError As String = ""
         Dim X As Integer = 0
-        Dim strFinalTest As String
         Dim strChoice() As String
 
         If Len(Trim(txtQG.Text)) = 0 Then strError = strError & "Question Group has not been entered" & vbCrLf
