@@ -2,10 +2,7 @@ Imports System.IO
 
 Public Class Form1
     Dim filename As String
-    Dim retVal As Integer
-    Dim FileInput As String
-    Dim PPState As String = "Pause"
-    Dim TmrNum As Integer = 1000
+    Dim intVolume As Integer = 1000
     ''' <summary>
     ''' All video control goes through this ANSI MCI command interface; a callback handle of 0
     ''' requests no notifications.
@@ -338,7 +335,7 @@ Public Class Form1
                     If LCase(Strings.Right(strPictures(intCurrentPicture), 3)) = "jpg" Then
                         'jpg file
                         'change pb1 to picture box
-                        retVal = mciSendString("close movie", 0, 0, 0)
+                        mciSendString("close movie", 0, 0, 0)
                         pb1.SendToBack()
                         If pb1.Image IsNot Nothing Then pb1.Image.Dispose()
                         pb1.Image = Nothing
@@ -357,12 +354,11 @@ Public Class Form1
                         'avi file play it
 
                         'change pb1 to picture box
-                        Dim startPoint As Integer = 0 * 60 + 0
+                        Dim startPoint As Integer = 0
                         mciSendString("close movie", 0, 0, 0)
                         pb1.Image = Nothing
                         pb1.SizeMode = PictureBoxSizeMode.Zoom
                         pb1.SendToBack()
-                        PPState = "Play"
 
                         'make movie full screen on the picturebox control
                         Dim startX As Integer
@@ -382,8 +378,7 @@ Public Class Form1
                         ' command addresses it through the alias "movie", which is why each new
                         ' background first closes that alias.
                         mciSendString("open " & filename & " type mpegvideo alias movie parent " & pb1.Handle.ToInt32() & " style child", 0, 0, 0)
-                        FileInput = glbStorageFolder & "\Background\" & strPictures(intCurrentPicture)
-                        mciSendString("setaudio movie volume to " & TmrNum, 0, 0, 0)
+                        mciSendString("setaudio movie volume to " & intVolume, 0, 0, 0)
                         ' Sizing must follow the open, because the native source size can only be
                         ' queried once the device is open.
                         SizeVideoWindow(pb1.Size)
@@ -458,7 +453,7 @@ Public Class Form1
             ' Restarting from 0 once playback has ended makes background videos loop for as long
             ' as the game runs.
             If Not IsPlaying() Then
-                retVal = mciSendString("play movie from " & 0, 0, 0, 0)
+                mciSendString("play movie from 0", 0, 0, 0)
             End If
 
             If strColorSequence = "S" Then
