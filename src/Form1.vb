@@ -217,7 +217,7 @@ Public Class Form1
                     intIterations = LineArray(31)
                 End If
 
-                Dim frmImageToBeResized As Image
+                Dim imgToBeResized As Image
                 Dim intCounter As Integer
                 For intCounter = 0 To 5
                     ' Colours are stored as the signed 32-bit Color.ToArgb value, so opaque
@@ -232,23 +232,23 @@ Public Class Form1
                         imgPicturesFileName(intCounter) = Nothing
                     ElseIf File.Exists(glbStorageFolder & "\Buttons\" & LineArray(intCounter + 24)) = True Then
                         imgPicturesFileName(intCounter) = LineArray(intCounter + 24)
-                        frmImageToBeResized = Image.FromFile((glbStorageFolder & "\Buttons\" & imgPicturesFileName(intCounter)).Replace("\", IO.Path.DirectorySeparatorChar))
+                        imgToBeResized = Image.FromFile((glbStorageFolder & "\Buttons\" & imgPicturesFileName(intCounter)).Replace("\", IO.Path.DirectorySeparatorChar))
                         ' Only S, M and L produce a resized picture; any other size code leaves
                         ' imgPictures unchanged for this slot.
                         Select Case strButtonSize
                             Case "S"
-                                imgPictures(intCounter) = ResizeImage(frmImageToBeResized, 80, 80)
+                                imgPictures(intCounter) = ResizeImage(imgToBeResized, 80, 80)
                             Case "M"
-                                imgPictures(intCounter) = ResizeImage(frmImageToBeResized, 180, 180)
+                                imgPictures(intCounter) = ResizeImage(imgToBeResized, 180, 180)
                             Case "L"
-                                imgPictures(intCounter) = ResizeImage(frmImageToBeResized, 280, 280)
+                                imgPictures(intCounter) = ResizeImage(imgToBeResized, 280, 280)
                         End Select
-                        frmImageToBeResized.Dispose()
+                        imgToBeResized.Dispose()
                     Else
                         blnUsePictures(intCounter) = False
                     End If
                 Next
-                frmImageToBeResized = Nothing
+                imgToBeResized = Nothing
 
                 'populate random values
                 BuildRandomColors()
@@ -341,9 +341,7 @@ Public Class Form1
                         pb1.Image = Nothing
                         pb1.SizeMode = PictureBoxSizeMode.StretchImage
                         pb1.BackgroundImageLayout = ImageLayout.Tile
-                        Dim frmImageToBeResized2 As Bitmap = New Bitmap((glbStorageFolder & "\Background\" & strPictures(intCurrentPicture)).Replace("\", IO.Path.DirectorySeparatorChar))
-                        pb1.Image = frmImageToBeResized2
-                        frmImageToBeResized2 = Nothing
+                        pb1.Image = New Bitmap((glbStorageFolder & "\Background\" & strPictures(intCurrentPicture)).Replace("\", IO.Path.DirectorySeparatorChar))
 
                         'increase for next iteratation
                         intCurrentPicture = intCurrentPicture + 1
@@ -441,14 +439,12 @@ Public Class Form1
         RoundButton1.Visible = False
         Try
             Dim r As New Random
-            ' The value drawn from the height range goes to Top and the one from the width range
-            ' goes to Left. The exclusive upper bound keeps the whole button inside pb1. If pb1 is
-            ' smaller than the button, Next throws, and the Catch skips the rest of this block for
-            ' the tick.
-            Dim x = r.Next(0, pb1.Height - RoundButton1.Height)
-            Dim y = r.Next(0, pb1.Width - RoundButton1.Width)
-            RoundButton1.Left = y
-            RoundButton1.Top = x
+            ' The exclusive upper bound keeps the whole button inside pb1. If pb1 is smaller than
+            ' the button, Next throws, and the Catch skips the rest of this block for the tick.
+            Dim y = r.Next(0, pb1.Height - RoundButton1.Height)
+            Dim x = r.Next(0, pb1.Width - RoundButton1.Width)
+            RoundButton1.Left = x
+            RoundButton1.Top = y
 
             ' Restarting from 0 once playback has ended makes background videos loop for as long
             ' as the game runs.
