@@ -289,7 +289,7 @@ Public Class Form1
                 RoundButton1.Height = 280
         End Select
         If Trim(strGroupLevel) = "" Then
-            intMaximumScore = CInt("0")
+            intMaximumScore = 0
             lblQuestionGroup.Text = "No question groups requested"
             strQuestionGroup = ""
         Else

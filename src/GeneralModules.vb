@@ -182,9 +182,9 @@ Module GeneralModules
         'BackColor
         '
         If passGround = "F" Then
-            passColor = CType(PassObject.ForeColor, Color)
+            passColor = PassObject.ForeColor
         Else
-            passColor = CType(PassObject.BackColor, Color)
+            passColor = PassObject.BackColor
         End If
         '
         If DG.ShowDialog = DialogResult.OK Then

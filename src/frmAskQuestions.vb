@@ -101,8 +101,8 @@ Public Class frmAskQuestions
         Try
             ' AnswerNo is 1-based. The Try also absorbs a cleared selection (index -1) and an
             ' AnswerNo outside the list.
-            txtCorrectAnswer.Text = CType(lstChooseOne.Items(QOneGrp(intQuestion).AnswerNo - 1), String)
-            txtAnswer.Text = CType(lstChooseOne.Items(lstChooseOne.SelectedIndex), String)
+            txtCorrectAnswer.Text = lstChooseOne.Items(QOneGrp(intQuestion).AnswerNo - 1)
+            txtAnswer.Text = lstChooseOne.Items(lstChooseOne.SelectedIndex)
         Catch ex As Exception
         End Try
     End Sub

@@ -164,14 +164,14 @@ Public Class frmConfiguration
 
                         End If
                         ' Field 15 is the button size letter.
-                        txtButtonSize.Text() = strSetupValues(15)
+                        txtButtonSize.Text = strSetupValues(15)
                         dgv2.Rows(i).Cells(0).Value = (i + 1).ToString
                         ' Fields 18 to 23 are the use-picture flags for rows 0 to 5, stored as
                         ' "True" or "False".
                         dgv2.Rows(i).Cells(1).Value = CBool(strSetupValues(i + 18))
                         ' Fields 1 to 6 hold Color.ToArgb values, which are signed. For example,
                         ' Aqua is stored as -16711681 (FF00FFFF).
-                        dgv2.Rows(i).Cells(2).Style.BackColor() = Color.FromArgb(strSetupValues(i + 1))
+                        dgv2.Rows(i).Cells(2).Style.BackColor = Color.FromArgb(strSetupValues(i + 1))
                         ' Fields 24 to 29 hold the button picture file names. An empty field means
                         ' the row has no picture.
                         If Len(strSetupValues(i + 24)) = 0 Then ''check to see if a picture has been assigned
@@ -423,7 +423,7 @@ Public Class frmConfiguration
             ' The one-colour number is 1-based. Non-numeric text, even with one-colour mode off, or
             ' a number outside 1 to the colour count, falls back to "1".
             If IsNumeric(txtOneColorToUse.Text) Then
-                If CInt(txtOneColorToUse.Text) > nudColorsToUse.Value() Or CInt(txtOneColorToUse.Text) < 1 Then
+                If CInt(txtOneColorToUse.Text) > nudColorsToUse.Value Or CInt(txtOneColorToUse.Text) < 1 Then
                     txtOneColorToUse.Text = "1"
                 End If
             Else
@@ -435,7 +435,7 @@ Public Class frmConfiguration
             ' The line is written with no line break, and only the first line is ever read back.
             Dim sw As New StreamWriter(glbStorageFolder & "\SAG3_Setup.txt", False)
             Dim strString As String = ""
-            strString = (nudColorsToUse.Value() & ",")
+            strString = nudColorsToUse.Value & ","
             ''The following represents the entries for the colors to be used
             ''and the default sequence they will be displayed
             strString = strString & dgv2.Rows(0).Cells(2).Style.BackColor.ToArgb.ToString & ","
@@ -595,7 +595,7 @@ Public Class frmConfiguration
     ''' </summary>
     Private Sub nudColorsToUse_ValueChanged(sender As Object, e As EventArgs) Handles nudColorsToUse.ValueChanged
         For i = 0 To 5
-            If i <= nudColorsToUse.Value() - 1 Then
+            If i <= nudColorsToUse.Value - 1 Then
                 Try
                     dgv2.Rows.Item(i).Visible = True
                 Catch ex As Exception
