@@ -556,7 +556,6 @@ Public Class Form1
         Dim strEndgame As String = ""
         Dim blnCounterSet As Boolean
         tmrMove.Enabled = False
-        tmrElapsed.Enabled = True
         tmrElapsed.Enabled = False
         RoundButton1.Visible = False
         mciSendString("close movie", 0, 0, 0)

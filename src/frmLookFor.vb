@@ -12,9 +12,7 @@ Public Class frmLookFor
             If Not blnUsePictures(intOneColorToUse) Then
                 RoundButton1.BackColor = clrBackColor(intOneColorToUse)
             Else
-                If blnUsePictures(intOneColorToUse) Then
-                    RoundButton1.Image = imgImageRandom(intOneColorToUse)
-                End If
+                RoundButton1.Image = imgImageRandom(intOneColorToUse)
             End If
         End If
 

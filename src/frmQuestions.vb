@@ -110,12 +110,9 @@ Public Class frmQuestions
             If Len(Trim(txtQN.Text)) = 0 Then
                 'Then they are adding another Group only so no need to check the question
                 Exit Sub
-            Else
-                GoTo ChkQuestion
             End If
         End If
 
-ChkQuestion:
         'Check Question Number
         If Len(Trim(txtQN.Text)) = 0 Then
             strError = strError & "Question Number has not been entered" & vbCrLf
