@@ -1,7 +1,7 @@
 Public Class frmAskQuestions
 
     Private intQuestion As Integer = 0
-    Private strarr() As String
+    Private strChoices() As String
     Private intSub As Integer = 0
     Private blnPictures As Boolean = False
 
@@ -21,9 +21,9 @@ Public Class frmAskQuestions
         If QOneGrp(intQuestion).Multi = True Then
             lblChooseOne.Visible = True
             lstChooseOne.Visible = True
-            strarr = Split(QOneGrp(intQuestion).Answer, ":")
-            For intSub = 0 To strarr.Length - 1
-                lstChooseOne.Items.Add(strarr(intSub))
+            strChoices = Split(QOneGrp(intQuestion).Answer, ":")
+            For intSub = 0 To strChoices.Length - 1
+                lstChooseOne.Items.Add(strChoices(intSub))
             Next
             ' One spare row plus one row per choice, so every choice shows without scrolling.
             lstChooseOne.Height = lstChooseOne.ItemHeight + (lstChooseOne.Items.Count * lstChooseOne.ItemHeight)

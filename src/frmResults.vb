@@ -1,7 +1,7 @@
 Public Class frmResults
     Private Sub frmResults_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim Ar() As String
-        Dim mPercentage As Double = 0.0
+        Dim mTimeTaken As Double = 0.0
         Dim mStringOut As String = ""
         Try
             If IO.File.Exists(glbStorageFolder & "\SAG3_Results.txt") = True Then
@@ -23,11 +23,11 @@ Public Class frmResults
                         Try
                             ' A time that does not convert to a number shows as 0.0; for example,
                             ' 12.345 shows as "12.3".
-                            mPercentage = Ar(2)
+                            mTimeTaken = Ar(2)
                         Catch ex As Exception
-                            mPercentage = 0
+                            mTimeTaken = 0
                         End Try
-                        mStringOut = Format(mPercentage, "####0.0")
+                        mStringOut = Format(mTimeTaken, "####0.0")
                         dgv1.Rows.Add(New Object() {Ar(0), Ar(1), mStringOut, Ar(3), Ar(4), Ar(5), Ar(6), Ar(7), Ar(8), Ar(9), Ar(10), Ar(11)})
                         strTemp1 = objReader1.ReadLine()
                     End If
